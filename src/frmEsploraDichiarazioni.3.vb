@@ -109,7 +109,7 @@ Partial Public Class frmEsploraDichiarazioni
         Dim codFisConiuge As String = String.Empty
         ' codFisConiuge is filled by the call only when a joint return is found. The link stays
         ' hidden otherwise.
-        If mgrEsplora.DichiarazioneCongiunta(txtPFAnnoDichiarazione.Text, txtPFCodiceFiscale.Text, txtFiltroIdentificativoTelematico.Text, codFisConiuge) Then
+        If mgrEsplora.DichiarazioneCongiunta(txtPFAnnoDichiarazione.Text, txtPFCodiceFiscale.Text, txtPFIdentificativoTelematico.Text, codFisConiuge) Then
             ' The spouse's tax code is kept in Tag and read back when the link is clicked.
             lnkModello720VaiConiuge.Tag = codFisConiuge
             lnkModello720VaiConiuge.Visible = True
@@ -347,7 +347,7 @@ Partial Public Class frmEsploraDichiarazioni
                                                                     txtFiltroRedditoDa.Text, _
                                                                     txtFiltroRedditoA.Text)
 
-        Dim fEx As New LeggiRedditi.btnEsportaReport
+        Dim fEx As New LeggiRedditi.frmEsportUnaRiga
         fEx.DatiExport = tabExport
         fEx.ShowDialog()
 

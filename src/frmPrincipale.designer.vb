@@ -26,6 +26,7 @@ Partial Class frmPrincipale
         Me.grdFlussi = New System.Windows.Forms.DataGridView
         Me.btnImporta = New System.Windows.Forms.Button
         Me.btnElimina = New System.Windows.Forms.Button
+        Me.btnEsplora = New System.Windows.Forms.Button
         Me.btnChiudi = New System.Windows.Forms.Button
         Me.pbarImportazione = New System.Windows.Forms.ProgressBar
         Me.lblStato = New System.Windows.Forms.Label
@@ -74,6 +75,15 @@ Partial Class frmPrincipale
         Me.btnElimina.Text = "Elimina"
         Me.btnElimina.UseVisualStyleBackColor = True
         '
+        'btnEsplora
+        '
+        Me.btnEsplora.Location = New System.Drawing.Point(224, 340)
+        Me.btnEsplora.Name = "btnEsplora"
+        Me.btnEsplora.Size = New System.Drawing.Size(160, 28)
+        Me.btnEsplora.TabIndex = 4
+        Me.btnEsplora.Text = "Esplora dichiarazioni"
+        Me.btnEsplora.UseVisualStyleBackColor = True
+        '
         'btnChiudi
         '
         Me.btnChiudi.Location = New System.Drawing.Point(572, 340)
@@ -110,6 +120,7 @@ Partial Class frmPrincipale
         Me.Controls.Add(Me.grdFlussi)
         Me.Controls.Add(Me.btnImporta)
         Me.Controls.Add(Me.btnElimina)
+        Me.Controls.Add(Me.btnEsplora)
         Me.Controls.Add(Me.btnChiudi)
         Me.Controls.Add(Me.pbarImportazione)
         Me.Controls.Add(Me.lblStato)
@@ -127,6 +138,7 @@ Partial Class frmPrincipale
     Friend WithEvents grdFlussi As System.Windows.Forms.DataGridView
     Friend WithEvents btnImporta As System.Windows.Forms.Button
     Friend WithEvents btnElimina As System.Windows.Forms.Button
+    Friend WithEvents btnEsplora As System.Windows.Forms.Button
     Friend WithEvents btnChiudi As System.Windows.Forms.Button
     Friend WithEvents pbarImportazione As System.Windows.Forms.ProgressBar
     Friend WithEvents lblStato As System.Windows.Forms.Label

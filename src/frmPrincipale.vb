@@ -64,6 +64,12 @@ Public Class frmPrincipale
         End If
     End Sub
 
+    Private Sub btnEsplora_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEsplora.Click
+        Using frm As New frmEsploraDichiarazioni
+            frm.ShowDialog(Me)
+        End Using
+    End Sub
+
     Private Sub btnChiudi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChiudi.Click
         Me.Close()
     End Sub

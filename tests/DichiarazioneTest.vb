@@ -6,7 +6,7 @@ Public Class DichiarazioneTest
         Prepara()
     End Sub
 
-    Private Function Ricerca(Optional cf As String = "", Optional cognome As String = "", Optional nome As String = "", Optional tipopers As Integer = 0, Optional anno As String = "", Optional modello As String = "", Optional tipoRed As String = "", Optional da As String = "", Optional a As String = "") As DataTable
+    Private Function Ricerca(Optional cf As String = "", Optional cognome As String = "", Optional nome As String = "", Optional tipopers As Integer = 0, Optional anno As String = "2013", Optional modello As String = "", Optional tipoRed As String = "", Optional da As String = "", Optional a As String = "") As DataTable
         Return mgr.DichiarazioniRicerca(cf, cognome, nome, "", "", tipopers, anno, "", modello, tipoRed, da, a)
     End Function
 
@@ -79,7 +79,7 @@ Public Class DichiarazioneTest
         Dim stampa As DataTable = mgr.DichiarazioniDatiStampa("RSSMRA", "", "", "", "", 0, "2013", "", "", "", "")
         Assert.Equal("25.000 €", stampa.Select("Codice='RN004001'").Single()("Valore"))
         Assert.Equal("Unico persone fisiche", stampa.Rows(0)("Modelli"))
-        Dim sostituto As DataTable = mgr.DichiarazioniDatiStampa("NREGPP", "", "", "", "", 0, "", "", "", "", "")
+        Dim sostituto As DataTable = mgr.DichiarazioniDatiStampa("NREGPP", "", "", "", "", 0, "2013", "", "", "", "")
         Assert.Equal("12", sostituto.Select("Codice='DB001003'").Single()("Valore"))
         Dim export As DataTable = mgr.DichiarazioniRicercaExportModelli("", "", "", "", "", 0, "2013", "", "", "", "")
         Assert.Equal(5, export.Rows.Count)

@@ -8,6 +8,7 @@ Public Module Prova
 
     Private pronta As Boolean
     Public IDFlusso As String
+    Public IDFlusso2009 As String
 
     ''' <summary>
     ''' A record of 525 characters with the given values at the given positions (pairs).
@@ -21,12 +22,12 @@ Public Module Prova
     End Function
 
     ''' <summary>
-    ''' A file of 2013 returns: a person of model U, a joint 730 of two spouses, a 770/S return and
+    ''' A file of returns: a person of model U, a joint 730 of two spouses, a 770/S return and
     ''' a company of model 5.
     ''' </summary>
-    Public Function FileDichiarazioni(ByVal progressivo As String) As String
+    Public Function FileDichiarazioni(ByVal progressivo As String, Optional ByVal anno As String = "2013") As String
         Dim righe As String() = {
-            Riga(0, "A", 1, "H501", 5, "U", 6, "2013", 10, progressivo, 14, "20130615"),
+            Riga(0, "A", 1, "H501", 5, "U", 6, anno, 10, progressivo, 14, "20130615"),
             Riga(0, "B", 1, "U", 2, "IDTELU", 30, "RSSMRA70A01H501U", 46, "D", 47, "ROSSI", 71, "MARIO", 91, "H501", 95, "01011970", 103, "M", 104, "620100", 122, "H501", 126, "H501", 130, "VIA ROMA 1", 170, "RN004001000000250000", 189, "RN001001000000300000"),
             Riga(0, "B", 1, "3", 2, "IDTEL730", 30, "BNCLCU80A01F205X", 46, "D", 47, "BIANCHI", 71, "LUCA", 91, "F205", 95, "01011980", 103, "M", 122, "F205", 126, "F205", 130, "VIA MILANO 2", 170, "PL014001000000180000"),
             Riga(0, "B", 1, "3", 2, "IDTEL730", 30, "VRDANN82A41F205Y", 46, "C", 47, "VERDI", 71, "ANNA", 91, "Z404", 95, "01011982", 103, "F", 122, "F205", 126, "F205", 130, "VIA MILANO 2", 170, "PL014002000000120000"),
@@ -60,10 +61,13 @@ Public Module Prova
     Public Sub Prepara()
         If pronta Then Return
         Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
-        IO.File.Delete("LeggiRedditiTest.db")
+        For Each file As String In IO.Directory.GetFiles(".", "LeggiRedditiTest.db*")
+            IO.File.Delete(file)
+        Next
         AggiornamentiVersione.ApplicaPrimaLogin()
         AggiornamentiVersione.Applica()
         IDFlusso = Importa(FileDichiarazioni("0001"))
+        IDFlusso2009 = Importa(FileDichiarazioni("0009", "2009"))
         pronta = True
     End Sub
 
