@@ -274,8 +274,14 @@ Namespace JetStandIn
             Me.Comando = comando
         End Sub
 
+        Private mSenzaTipo As Boolean()
+
+        ' A column that comes from no table column (an expression, a literal) has no declared type.
         Private Function SenzaTipo(ordinal As Integer) As Boolean
-            Return Inner.GetDataTypeName(ordinal) = "" OrElse Inner.GetSchemaTable.Rows(ordinal)("BaseColumnName") Is DBNull.Value
+            If mSenzaTipo Is Nothing Then
+                mSenzaTipo = (From r As DataRow In Inner.GetSchemaTable.Rows Select r("BaseColumnName") Is DBNull.Value).ToArray
+            End If
+            Return mSenzaTipo(ordinal)
         End Function
 
         Public Overrides Function GetFieldType(ordinal As Integer) As Type

@@ -29,7 +29,7 @@ Public Class AggiornamentiVersioneTest
     End Sub
 
     <Fact>
-    Public Sub UnDatabaseSenzaVersioneRiparteDaUno()
+    Public Sub UnaVersioneNullaSollevaErrore()
         DB.ExecQry("UPDATE DatabaseInfo SET Versione=NULL")
         Try
             ' Reading fails on the NULL, and creating DatabaseInfo again fails on the table there.

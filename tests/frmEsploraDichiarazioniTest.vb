@@ -167,7 +167,7 @@ Public Class frmEsploraDichiarazioniTest
     End Sub
 
     <Fact>
-    Public Sub AppertoConIFiltriLiMostra()
+    Public Sub ApertoConIFiltriLiMostra()
         Dim filtri As String = ""
         Dim proprietario As New Form
         proprietario.Show()
