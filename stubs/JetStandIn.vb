@@ -259,7 +259,8 @@ Namespace JetStandIn
 
     ''' <summary>
     ''' The SQLite reader, with Object as the type of every column that has no declared type and no
-    ''' keys in its schema, so that a DataTable takes rows that mix numbers and text.
+    ''' keys nor size limits in its schema, so that a DataTable takes rows that mix numbers and text,
+    ''' and a UNION's column takes values longer than those of its first half.
     ''' </summary>
     Public Class JetDataReader
         Inherits DbDataReader
@@ -291,11 +292,12 @@ Namespace JetStandIn
 
         Public Overrides Function GetSchemaTable() As DataTable
             Dim schema As DataTable = Inner.GetSchemaTable.Copy
-            For Each colonna As String In {"DataType", "IsKey", "IsUnique", "IsAutoIncrement", "AllowDBNull", "IsReadOnly"}
+            For Each colonna As String In {"DataType", "ColumnSize", "IsKey", "IsUnique", "IsAutoIncrement", "AllowDBNull", "IsReadOnly"}
                 schema.Columns(colonna).ReadOnly = False
             Next
             For i As Integer = 0 To schema.Rows.Count - 1
                 schema.Rows(i)("DataType") = GetFieldType(i)
+                schema.Rows(i)("ColumnSize") = -1
                 schema.Rows(i)("IsKey") = False
                 schema.Rows(i)("IsUnique") = False
                 schema.Rows(i)("IsAutoIncrement") = False

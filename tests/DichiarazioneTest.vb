@@ -22,10 +22,10 @@ Public Class DichiarazioneTest
         Assert.Equal("ROMA", rossi("ComuneNascita"))
         Assert.Equal("Persona giuridica", Ricerca(cognome:="ALFA").Rows.Cast(Of DataRow).Single()("TipoPersona"))
         Assert.Equal(4, Ricerca(tipopers:=1).Rows.Count)
-        Assert.Equal(1, Ricerca(tipopers:=2).Rows.Count)
+        Assert.Equal(3, Ricerca(tipopers:=2).Rows.Count)
         Assert.Equal(0, Ricerca(nome:="MARIO", tipopers:=2).Rows.Count)
         Assert.Equal(2, Ricerca(modello:="3").Rows.Count)
-        Assert.Equal(5, Ricerca(anno:="2013").Rows.Count)
+        Assert.Equal(7, Ricerca(anno:="2013").Rows.Count)
         Assert.Equal(0, Ricerca(anno:="2012").Rows.Count)
     End Sub
 
@@ -49,7 +49,7 @@ Public Class DichiarazioneTest
         Assert.Equal("ROMA", persona("ComuneNascita"))
         Assert.Equal("Produzione di software non connesso all'edizione", persona("DescrizioneRE"))
         Dim societa As DataRow = mgr.OttieniInfoDichiarazione(ID("01234567890"), False)
-        Assert.Equal("ALFA SNC", societa("Denominazione"))
+        Assert.Equal(DenominazioneSocieta, societa("Denominazione"))
         Assert.Equal("BOLOGNA", societa("ComuneDomicilio"))
         Assert.Equal("Demolizione", societa("DescrizioneRE"))
         Assert.Null(mgr.OttieniInfoDichiarazione("-1", True))
@@ -82,7 +82,7 @@ Public Class DichiarazioneTest
         Dim sostituto As DataTable = mgr.DichiarazioniDatiStampa("NREGPP", "", "", "", "", 0, "2013", "", "", "", "")
         Assert.Equal("12", sostituto.Select("Codice='DB001003'").Single()("Valore"))
         Dim export As DataTable = mgr.DichiarazioniRicercaExportModelli("", "", "", "", "", 0, "2013", "", "", "", "")
-        Assert.Equal(5, export.Rows.Count)
+        Assert.Equal(7, export.Rows.Count)
         Assert.Equal("SSTTRR60A01L219X", export.Select("CodiceFiscaleDichiarante='NREGPP60A01L219Z'").Single()("CodiceFiscaleSostituto"))
     End Sub
 

@@ -7,11 +7,11 @@ Public Class ImportTest
     <Fact>
     Public Sub IlFileVieneImportatoInFlussiDichiarazioniEQuadri()
         Assert.Equal("2013", Valore("SELECT Anno FROM Flussi WHERE IDFlusso=" & IDFlusso))
-        Assert.Equal(7L, Valore("SELECT TotaleRecord FROM Flussi WHERE IDFlusso=" & IDFlusso))
-        Assert.Equal(5L, Valore("SELECT COUNT(*) FROM Dichiarazioni WHERE fIDFlusso=" & IDFlusso))
-        Assert.Equal("ALFA SNC", Valore("SELECT Denominazione FROM Dichiarazioni WHERE TipoModello='5' AND fIDFlusso=" & IDFlusso))
+        Assert.Equal(9L, Valore("SELECT TotaleRecord FROM Flussi WHERE IDFlusso=" & IDFlusso))
+        Assert.Equal(7L, Valore("SELECT COUNT(*) FROM Dichiarazioni WHERE fIDFlusso=" & IDFlusso))
+        Assert.Equal(DenominazioneSocieta, Valore("SELECT Denominazione FROM Dichiarazioni WHERE TipoModello='5' AND fIDFlusso=" & IDFlusso))
         Assert.Equal("00000025000", Valore("SELECT ValoreContabile FROM DichiarazioniQuadri INNER JOIN Dichiarazioni ON fIDDichiarazione=IDDichiarazione WHERE CodiceQuadro='U-2012-RN004001' AND fIDFlusso=" & IDFlusso))
-        Assert.Equal(7L, Valore("SELECT COUNT(*) FROM DichiarazioniQuadri INNER JOIN Dichiarazioni ON fIDDichiarazione=IDDichiarazione WHERE fIDFlusso=" & IDFlusso))
+        Assert.Equal(9L, Valore("SELECT COUNT(*) FROM DichiarazioniQuadri INNER JOIN Dichiarazioni ON fIDDichiarazione=IDDichiarazione WHERE fIDFlusso=" & IDFlusso))
     End Sub
 
     <Fact>
@@ -34,7 +34,7 @@ Public Class ImportTest
         Dim riga As DataRow = Import.OttieniRiepilogoFlussi.Select("IDFlusso=" & id).Single
         Assert.Equal("ROMA", riga("comune"))
         Assert.Equal("Unico persone fisiche", riga("Modello"))
-        Assert.Equal(5L, riga("TotaleRecord"))
+        Assert.Equal(7L, riga("TotaleRecord"))
         Import.EliminaFlusso(id)
         Assert.Empty(Import.OttieniRiepilogoFlussi.Select("IDFlusso=" & id))
         Assert.Equal(0L, Valore("SELECT COUNT(*) FROM Dichiarazioni WHERE fIDFlusso=" & id))

@@ -9,6 +9,7 @@ Public Module Prova
     Private pronta As Boolean
     Public IDFlusso As String
     Public IDFlusso2009 As String
+    Public Const DenominazioneSocieta As String = "ALFA SNC DI GIALLI PAOLO, BRUNI CARLO E FERRI ELENA"
 
     ''' <summary>
     ''' A record of 525 characters with the given values at the given positions (pairs).
@@ -22,8 +23,8 @@ Public Module Prova
     End Function
 
     ''' <summary>
-    ''' A file of returns: a person of model U, a joint 730 of two spouses, a 770/S return and
-    ''' a company of model 5.
+    ''' A file of returns: a person of model U, a joint 730 of two spouses, a 770/S return, a
+    ''' company of model 5, one of model 6 and a body of model 8.
     ''' </summary>
     Public Function FileDichiarazioni(ByVal progressivo As String, Optional ByVal anno As String = "2013") As String
         Dim righe As String() = {
@@ -32,8 +33,10 @@ Public Module Prova
             Riga(0, "B", 1, "3", 2, "IDTEL730", 30, "BNCLCU80A01F205X", 46, "D", 47, "BIANCHI", 71, "LUCA", 91, "F205", 95, "01011980", 103, "M", 122, "F205", 126, "F205", 130, "VIA MILANO 2", 170, "PL014001000000180000"),
             Riga(0, "B", 1, "3", 2, "IDTEL730", 30, "VRDANN82A41F205Y", 46, "C", 47, "VERDI", 71, "ANNA", 91, "Z404", 95, "01011982", 103, "F", 122, "F205", 126, "F205", 130, "VIA MILANO 2", 170, "PL014002000000120000"),
             Riga(0, "B", 1, "S", 2, "IDTELS", 30, "NREGPP60A01L219Z", 46, "D", 47, "NERI", 71, "GIUSEPPE", 91, "L219", 95, "01011960", 103, "M", 104, "SSTTRR60A01L219X", 122, "L219", 126, "L219", 130, "VIA TORINO 4", 170, "DB001001ABC", 189, "DB00100300000000012"),
-            Riga(0, "B", 1, "5", 2, "IDTEL5", 30, "01234567890", 46, "ALFA SNC", 97, "01", 99, "1", 100, "1", 101, "0", 102, "00", 104, "431100", 122, "A944", 126, "A944", 130, "VIA BOLOGNA 3", 170, "RN007001000001000000"),
-            Riga(0, "Z", 22, "000000007")}
+            Riga(0, "B", 1, "5", 2, "IDTEL5", 30, "01234567890", 46, DenominazioneSocieta, 97, "01", 99, "1", 100, "1", 101, "0", 102, "00", 104, "431100", 122, "A944", 126, "A944", 130, "VIA BOLOGNA 3", 170, "RN007001000001000000"),
+            Riga(0, "B", 1, "6", 2, "IDTEL6", 30, "09876543210", 46, "BETA COSTRUZIONI GENERALI SOCIETA' PER AZIONI", 97, "22", 99, "1", 100, "1", 101, "0", 102, "00", 104, "691000", 122, "A944", 126, "A944", 130, "VIA EMILIA PONENTE 1234", 170, "RN010001000000400000"),
+            Riga(0, "B", 1, "8", 2, "IDTEL8", 30, "97012345678", 46, "ASSOCIAZIONE DELTA ONLUS - ASSISTENZA AGLI ANZIANI", 97, "12", 99, "1", 100, "1", 101, "1", 102, "01", 104, "011100", 122, "L219", 126, "L219", 130, "CORSO FRANCIA 5", 170, "RN017001000000050000"),
+            Riga(0, "Z", 22, "000000009")}
         Dim nome As String = IO.Path.GetFullPath("dichiarazioni" & progressivo & ".txt")
         IO.File.WriteAllText(nome, String.Join(vbCrLf, righe) & vbCrLf, Text.Encoding.ASCII)
         Return nome

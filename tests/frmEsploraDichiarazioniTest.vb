@@ -50,8 +50,8 @@ Public Class frmEsploraDichiarazioniTest
     <Fact>
     Public Sub LaRicercaUsaOgniFiltroEContaLeDichiarazioni()
         frm.txtFiltroAnno.Text = "2009"
-        Assert.Equal(5, Cerca.Count)
-        Assert.Equal("Dichiarazioni visualizzate: 5", frm.lblNumeroDihiarazioniFisiche.Text)
+        Assert.Equal(7, Cerca.Count)
+        Assert.Equal("Dichiarazioni visualizzate: 7", frm.lblNumeroDihiarazioniFisiche.Text)
         Assert.Equal("", frm.lblTotaliRedditi.Text)
         For Each filtro As Action In {Sub() frm.txtFiltroCodiceFiscale.Text = "RSSMRA", Sub() frm.txtFiltroCognome.Text = "ROSS",
                                       Sub() frm.txtFiltroNome.Text = "MARIO", Sub() frm.txtFiltroComuneDomicilio.Text = "ROMA",
@@ -65,7 +65,7 @@ Public Class frmEsploraDichiarazioniTest
         Assert.Equal("", frm.txtFiltroIdentificativoTelematico.Text & frm.txtFiltroAnno.Text.Trim)
         frm.txtFiltroAnno.Text = "2009"
         frm.cmbTipoPersona.SelectedIndex = 2
-        Assert.Equal({"01234567890"}, Cerca)
+        Assert.Equal({"01234567890", "09876543210", "97012345678"}, Cerca.OrderBy(Function(cf) cf))
         frm.cmbTipoPersona.SelectedIndex = 1
         frm.cmbFiltroModello.SelectedIndex = frm.cmbFiltroModello.FindStringExact("Modello 730")
         Assert.Equal(2, Cerca.Count)
@@ -105,7 +105,7 @@ Public Class frmEsploraDichiarazioniTest
         frm.tabEsplora.SelectedIndex = 0
         Seleziona("01234567890")
         Assert.True(frm.pnlPersonaGiuridica.Visible)
-        Assert.Equal("ALFA SNC", frm.txtPGDenominazione.Text)
+        Assert.Equal(DenominazioneSocieta, frm.txtPGDenominazione.Text)
 
         frm.tabEsplora.SelectedIndex = 0
         Seleziona("NREGPP")
@@ -124,27 +124,27 @@ Public Class frmEsploraDichiarazioniTest
     <Fact>
     Public Sub LeEsportazioniScrivonoLeRigheDellaRicerca()
         frm.txtFiltroAnno.Text = "2009"
-        frm.txtFiltroCodiceFiscale.Text = "RSSMRA"
         For Each pulsante As Button In {frm.btnEsportaReport, frm.btnEsportaUnaRiga}
             Dim file As String = IO.Path.GetFullPath(pulsante.Name & ".csv")
             AlProssimoDialogo(Of frmEsportUnaRiga)(Sub(f) f.Esporta(file))
             pulsante.PerformClick()
             Dim righe As String() = IO.File.ReadAllLines(file)
-            Assert.Equal(2, righe.Length)
+            Assert.Equal(8, righe.Length)
             Assert.Contains("CodiceFiscaleDichiarante", righe(0).Split(";"c))
-            Assert.Contains("RSSMRA70A01H501U", righe(1).Split(";"c))
+            Assert.Contains(righe, Function(r) r.Split(";"c).Contains("RSSMRA70A01H501U"))
+            Assert.Contains(righe, Function(r) r.Split(";"c).Contains(DenominazioneSocieta))
         Next
     End Sub
 
     <Fact>
     Public Sub LaStampaMostraLeRigheDellaRicerca()
         frm.txtFiltroAnno.Text = "2009"
-        frm.txtFiltroCodiceFiscale.Text = "RSSMRA"
         Dim valori As New List(Of String)
         AlProssimoDialogo(Of frmStampa)(Sub(f) valori.AddRange(From r As DataGridViewRow In f.rptvVisualizzatore.Rows Select CStr(r.Cells("Denominazione").Value & " " & r.Cells("Codice").Value & " " & r.Cells("Valore").Value)))
         frm.btnStampa.PerformClick()
         Assert.Contains("ROSSI RN004001 25.000 €", valori)
-        Assert.Equal(2, valori.Count)
+        Assert.Contains(DenominazioneSocieta & " RN007001 100.000 €", valori)
+        Assert.Equal(9, valori.Count)
     End Sub
 
     <Fact>

@@ -27,7 +27,7 @@ Public Class frmPrincipaleTest
         Dim prima As List(Of String) = Flussi()
         frm.ImportaFile(FileDichiarazioni("0005"))
         Dim nuovo As String = Flussi.Except(prima).Single
-        Assert.Equal(7, frm.pbarImportazione.Value)
+        Assert.Equal(9, frm.pbarImportazione.Value)
         Assert.Empty(messaggi)
 
         frm.grdFlussi.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("IDFlusso").Value.ToString = nuovo).Selected = True
@@ -52,7 +52,7 @@ Public Class frmPrincipaleTest
             risposta = DialogResult.Yes
             frm.ImportaFile(file)
             Assert.Equal(primo, Flussi)
-            Assert.Equal(5L, Valore("SELECT COUNT(*) FROM Dichiarazioni WHERE fIDFlusso=" & primo.Last))
+            Assert.Equal(7L, Valore("SELECT COUNT(*) FROM Dichiarazioni WHERE fIDFlusso=" & primo.Last))
             Assert.All(messaggi, Sub(m) Assert.Contains("già stato importato", m))
             Assert.Equal(2, messaggi.Count)
         Finally
