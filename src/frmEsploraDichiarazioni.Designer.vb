@@ -350,7 +350,7 @@ Partial Class frmEsploraDichiarazioni
         Me.grdDichiarazioni.Name = "grdDichiarazioni"
         Me.grdDichiarazioni.ReadOnly = True
         Me.grdDichiarazioni.RowHeadersVisible = False
-        Me.grdDichiarazioni.RowTemplate.Height = 17
+        Me.grdDichiarazioni.RowTemplate.Height = 18
         Me.grdDichiarazioni.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.grdDichiarazioni.Size = New System.Drawing.Size(958, 379)
         Me.grdDichiarazioni.TabIndex = 4
@@ -1749,7 +1749,7 @@ Partial Class frmEsploraDichiarazioni
         Me.grdQuadriValori.Name = "grdQuadriValori"
         Me.grdQuadriValori.ReadOnly = True
         Me.grdQuadriValori.RowHeadersVisible = False
-        Me.grdQuadriValori.RowTemplate.Height = 16
+        Me.grdQuadriValori.RowTemplate.Height = 18
         Me.grdQuadriValori.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.grdQuadriValori.Size = New System.Drawing.Size(941, 176)
         Me.grdQuadriValori.TabIndex = 1
