@@ -889,7 +889,7 @@ Public Class AggiornamentiVersione
             DB.ExecQry(Qry)
             Qry = "INSERT INTO FiltriTipoReddito (IDFiltro, Anno, CodiceModelllo, DescrizioneFiltro, ValoreFiltro) VALUES (117, 2009, '3', 'REDDITO IMPONIBILE ADDIZIONALE COMUNALE IRPEF', 'PL071001, PL071002')"
             DB.ExecQry(Qry)
-            Qry = "INSERT INTO FiltriTipoReddito (IDFiltro, Anno, CodiceModelllo, DescrizioneFiltro, ValoreFiltro) VALUES (118, 2009, '3', 'ADDIZIONALE COMUNALE IRPEF DOVUTA', 'PL0075001, PL075002')"
+            Qry = "INSERT INTO FiltriTipoReddito (IDFiltro, Anno, CodiceModelllo, DescrizioneFiltro, ValoreFiltro) VALUES (118, 2009, '3', 'ADDIZIONALE COMUNALE IRPEF DOVUTA', 'PL075001, PL075002')"
             DB.ExecQry(Qry)
             Qry = "INSERT INTO FiltriTipoReddito (IDFiltro, Anno, CodiceModelllo, DescrizioneFiltro, ValoreFiltro) VALUES (119, 2009, 'S', 'REDDITO TOTALE  PRODOTTO (REDDITO DA LAVORO DIPENDENTE O DI PENSIONE)', 'DB001001')"
             DB.ExecQry(Qry)
@@ -993,7 +993,7 @@ Public Class AggiornamentiVersione
             DB.ExecQry(Qry)
             Qry = "INSERT INTO FiltriTipoReddito (IDFiltro, Anno, CodiceModelllo, DescrizioneFiltro, ValoreFiltro) VALUES (153, 2010, '3', 'REDDITO IMPONIBILE ADDIZIONALE COMUNALE IRPEF', 'PL071001, PL071002')"
             DB.ExecQry(Qry)
-            Qry = "INSERT INTO FiltriTipoReddito (IDFiltro, Anno, CodiceModelllo, DescrizioneFiltro, ValoreFiltro) VALUES (154, 2010, '3', 'ADDIZIONALE COMUNALE IRPEF DOVUTA', 'PL0075001, PL075002')"
+            Qry = "INSERT INTO FiltriTipoReddito (IDFiltro, Anno, CodiceModelllo, DescrizioneFiltro, ValoreFiltro) VALUES (154, 2010, '3', 'ADDIZIONALE COMUNALE IRPEF DOVUTA', 'PL075001, PL075002')"
             DB.ExecQry(Qry)
             Qry = "INSERT INTO FiltriTipoReddito (IDFiltro, Anno, CodiceModelllo, DescrizioneFiltro, ValoreFiltro) VALUES (155, 2010, 'S', 'REDDITO TOTALE  PRODOTTO (REDDITO DA LAVORO DIPENDENTE O DI PENSIONE)', 'DB001001')"
             DB.ExecQry(Qry)

@@ -540,7 +540,7 @@ Public Class Import
         'Controllo se il file è nel formato giusto
         Dim f As New IO.FileInfo(fileName)
 
-        If f.Length Mod DIMENSIONE_RECORD <> 0 Then
+        If f.Length = 0 Or f.Length Mod DIMENSIONE_RECORD <> 0 Then
             'Non è un file formato dichiarazioni
             Return False
         End If
@@ -554,6 +554,7 @@ Public Class Import
 
         Dim sr As New StreamReader(NomeFile)
         strTesta = sr.ReadLine
+        sr.Close()
 
         'Creo la where clause cosi viene già formattata da sola
         Dim whereClause As String = ""
@@ -834,6 +835,7 @@ Public Class Import
             FinalizzaImport(conn, strIdentity, anno, iTipoModello)
 
             conn.Close()
+            .Close()
         End With
     End Sub
 
@@ -853,7 +855,7 @@ Public Class Import
                 Return DB.fStr(val.Trim)
             Case InfoField.Tipo.Numerico
                 'Elimino gli 0 non significativi
-                While (val(0)) = "0"
+                While val.Length > 1 AndAlso (val(0)) = "0"
                     val = val.Substring(1)
                 End While
 

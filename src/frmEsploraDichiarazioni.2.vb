@@ -24,7 +24,7 @@ Partial Public Class frmEsploraDichiarazioni
         'Apparizione: tira fuori il form "super-topmost"
         own.Activate()
         own.BringToFront()
-        ShowDialog(own)
+        Return ShowDialog(own)
 
     End Function
 

@@ -603,13 +603,21 @@ Partial Public Class frmEsploraDichiarazioni
 
         Public Function Compare(ByVal x As DataRow, ByVal y As DataRow) As Integer Implements System.Collections.Generic.IComparer(Of System.Data.DataRow).Compare
             If Me.ordinamentoCrescente Then
-                ' The sign of the difference orders the rows. Swapping the operands in the other
-                ' branch gives descending order from the same subtraction, so every row must hold
-                ' a value in ValoreFiltro.
-                Return x("ValoreFiltro") - y("ValoreFiltro")
+                ' Swapping the operands in the other branch gives descending order from the same
+                ' comparison.
+                Return ConfrontaValori(x("ValoreFiltro"), y("ValoreFiltro"))
             Else
-                Return y("ValoreFiltro") - x("ValoreFiltro")
+                Return ConfrontaValori(y("ValoreFiltro"), x("ValoreFiltro"))
             End If
+        End Function
+
+        ''' <summary>
+        ''' Numbers by their value, before the values that are text or empty, which go in text order.
+        ''' </summary>
+        Private Shared Function ConfrontaValori(ByVal a As Object, ByVal b As Object) As Integer
+            If IsNumeric(a) AndAlso IsNumeric(b) Then Return Decimal.Compare(CDec(a), CDec(b))
+            If IsNumeric(a) OrElse IsNumeric(b) Then Return If(IsNumeric(a), -1, 1)
+            Return String.Compare(a.ToString, b.ToString)
         End Function
     End Class
 #End Region

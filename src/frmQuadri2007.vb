@@ -75,10 +75,11 @@ Public Class frmQuadri2007
     End Sub
 
     ''' <summary>
-    ''' An exception outside the per-line handlers ends DoWork, but this handler still runs and
-    ''' closes the form.
+    ''' An exception outside the per-line handlers ends DoWork; this handler shows its message,
+    ''' then closes the form.
     ''' </summary>
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
+        If e.Error IsNot Nothing Then MessageBox.Show(e.Error.Message)
         Me.puoChiudere = True
         Me.Close()
     End Sub

@@ -363,7 +363,7 @@ Public Class frmQuadri2009
                                       , {"3", "15", "3-2009-FD007001"} _
                                       , {"3", "17", "3-2009-FC007002"} _
                                       , {"3", "16", "3-2009-FD008001"} _
-                                      , {"3", "18", "3-2009-FD008002"} _
+                                      , {"3", "18", "3-2009-FC008002"} _
                                       , {"", "2", "3-2009-PL002001"} _
                                       , {"", "11", "3-2009-PL002002"} _
                                       , {"", "1", "3-2009-PL001001"} _
@@ -377,7 +377,7 @@ Public Class frmQuadri2009
                                       , {"", "15", "3-2009-FD007001"} _
                                       , {"", "17", "3-2009-FC007002"} _
                                       , {"", "16", "3-2009-FD008001"} _
-                                      , {"", "18", "3-2009-FD008002"} _
+                                      , {"", "18", "3-2009-FC008002"} _
                                       , {"S", "9", "S-2009-DB001001"} _
                                       , {"", "9", "S-2009-DB001001"} _
                                       , {"8", "2", "8-2009-RA052010"} _
@@ -432,7 +432,7 @@ Public Class frmQuadri2009
     ''' new Quadri rows, filters and links are written first, then existing declarations are renamed
     ''' to the 2009 codes. If any statement throws, the exception ends this method at that point.
     ''' BackgroundWorker passes the exception to RunWorkerCompleted in e.Error, and that handler
-    ''' still sets the flag and closes the form.
+    ''' shows its message, then sets the flag and closes the form.
     ''' </summary>
     Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         InserisciNuoviQuadriFiltri()
@@ -454,6 +454,7 @@ Public Class frmQuadri2009
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
+        If e.Error IsNot Nothing Then MessageBox.Show(e.Error.Message)
         ' The flag has to be set before Close, because the FormClosing handler cancels every close
         ' while it is False. Swapping these two lines leaves the form open for good.
         puoChiudere = True

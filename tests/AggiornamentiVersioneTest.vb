@@ -29,6 +29,24 @@ Public Class AggiornamentiVersioneTest
     End Sub
 
     <Fact>
+    Public Sub UnErroreDelleMaschereDiAggiornamentoVieneMostrato()
+        IO.File.Move("Quadri2007.txt", "Quadri2007.bak")
+        DB.ExecQry("ALTER TABLE Quadri RENAME TO QuadriAssente")
+        Try
+            For Each maschera As Form In {New frmQuadri2007, New frmQuadri2009}
+                Dim messaggio As Form = Nothing
+                Using AlProssimoDialogo(Of Form)(maschera, Sub(f) messaggio = f)
+                    maschera.ShowDialog()
+                End Using
+                Assert.NotNull(messaggio)
+            Next
+        Finally
+            IO.File.Move("Quadri2007.bak", "Quadri2007.txt")
+            DB.ExecQry("ALTER TABLE QuadriAssente RENAME TO Quadri")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub UnaVersioneNullaSollevaErrore()
         DB.ExecQry("UPDATE DatabaseInfo SET Versione=NULL")
         Try

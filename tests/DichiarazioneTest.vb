@@ -91,6 +91,9 @@ Public Class DichiarazioneTest
         Dim filtri As DataTable = mgr.FiltriTipiRedditiModello("2009", "3")
         Assert.NotEmpty(filtri.Rows)
         Assert.Contains(filtri.Rows.Cast(Of DataRow), Function(r) r("ValoreFiltro").ToString = "PL001001, PL001002")
+        Dim dovuta As String = filtri.Select("DescrizioneFiltro='ADDIZIONALE COMUNALE IRPEF DOVUTA'").Single()("ValoreFiltro")
+        Assert.Equal(150L, Ricerca(anno:="2009", tipoRed:=dovuta).Rows.Cast(Of DataRow).Single()("ValoreFiltro"))
+        Assert.Equal(dovuta, mgr.FiltriTipiRedditiModello("2010", "3").Select("DescrizioneFiltro='ADDIZIONALE COMUNALE IRPEF DOVUTA'").Single()("ValoreFiltro"))
         Assert.Empty(mgr.FiltriTipiRedditiModello("2013", "3").Rows)
     End Sub
 

@@ -11,7 +11,7 @@ Public Class ImportTest
         Assert.Equal(7L, Valore("SELECT COUNT(*) FROM Dichiarazioni WHERE fIDFlusso=" & IDFlusso))
         Assert.Equal(DenominazioneSocieta, Valore("SELECT Denominazione FROM Dichiarazioni WHERE TipoModello='5' AND fIDFlusso=" & IDFlusso))
         Assert.Equal("00000025000", Valore("SELECT ValoreContabile FROM DichiarazioniQuadri INNER JOIN Dichiarazioni ON fIDDichiarazione=IDDichiarazione WHERE CodiceQuadro='U-2012-RN004001' AND fIDFlusso=" & IDFlusso))
-        Assert.Equal(9L, Valore("SELECT COUNT(*) FROM DichiarazioniQuadri INNER JOIN Dichiarazioni ON fIDDichiarazione=IDDichiarazione WHERE fIDFlusso=" & IDFlusso))
+        Assert.Equal(10L, Valore("SELECT COUNT(*) FROM DichiarazioniQuadri INNER JOIN Dichiarazioni ON fIDDichiarazione=IDDichiarazione WHERE fIDFlusso=" & IDFlusso))
     End Sub
 
     <Fact>

@@ -14,22 +14,6 @@ Public Class frmEsploraDichiarazioniTest
         frm.Close()
     End Sub
 
-    ''' <summary>
-    ''' Runs azione on the form of type T once the modal loop that the next ShowDialog starts shows
-    ''' it, then closes that form.
-    ''' </summary>
-    Private Sub AlProssimoDialogo(Of T As Form)(ByVal azione As Action(Of T))
-        Dim timer As New Timer With {.Interval = 50}
-        AddHandler timer.Tick, Sub()
-                                   Dim f As T = Application.OpenForms.OfType(Of T).LastOrDefault
-                                   If f Is Nothing OrElse f Is frm Then Return
-                                   timer.Stop()
-                                   azione(f)
-                                   f.Close()
-                               End Sub
-        timer.Start()
-    End Sub
-
     Private Sub Gestore(ByVal nome As String, ByVal e As EventArgs)
         GetType(frmEsploraDichiarazioni).GetMethod(nome, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {frm, e})
     End Sub
@@ -87,6 +71,13 @@ Public Class frmEsploraDichiarazioniTest
 
         Gestore("grdDichiarazioni_ColumnHeaderMouseClick", New DataGridViewCellMouseEventArgs(frm.grdDichiarazioni.Columns("ValoreFiltro").Index, -1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
         Assert.Equal({12000L, 18000L}, From r As DataRow In CType(frm.grdDichiarazioni.DataSource, DataTable).Rows Select CLng(r("ValoreFiltro")))
+        ' Decimals a fraction apart, text and empty values, as an Access variant column holds them.
+        Dim misti As New DataTable
+        misti.Columns.Add("ValoreFiltro", GetType(Object))
+        For Each v As Object In {"ABC", 0.4D, 12L, "", 0.1D}
+            misti.Rows.Add(v)
+        Next
+        Assert.Equal({0.1D, 0.4D, 12L, "", "ABC"}, From r As DataRow In CType(frm.OrdinaRigheValoreFiltro(misti), DataTable).Rows Select r(0))
 
         frm.txtFiltroRedditoDa.Text = "15000"
         frm.txtFiltroRedditoA.Text = "20000"
@@ -126,7 +117,7 @@ Public Class frmEsploraDichiarazioniTest
         frm.txtFiltroAnno.Text = "2009"
         For Each pulsante As Button In {frm.btnEsportaReport, frm.btnEsportaUnaRiga}
             Dim file As String = IO.Path.GetFullPath(pulsante.Name & ".csv")
-            AlProssimoDialogo(Of frmEsportUnaRiga)(Sub(f) f.Esporta(file))
+            AlProssimoDialogo(Of frmEsportUnaRiga)(frm, Sub(f) f.Esporta(file))
             pulsante.PerformClick()
             Dim righe As String() = IO.File.ReadAllLines(file)
             Assert.Equal(8, righe.Length)
@@ -140,11 +131,11 @@ Public Class frmEsploraDichiarazioniTest
     Public Sub LaStampaMostraLeRigheDellaRicerca()
         frm.txtFiltroAnno.Text = "2009"
         Dim valori As New List(Of String)
-        AlProssimoDialogo(Of frmStampa)(Sub(f) valori.AddRange(From r As DataGridViewRow In f.rptvVisualizzatore.Rows Select CStr(r.Cells("Denominazione").Value & " " & r.Cells("Codice").Value & " " & r.Cells("Valore").Value)))
+        AlProssimoDialogo(Of frmStampa)(frm, Sub(f) valori.AddRange(From r As DataGridViewRow In f.rptvVisualizzatore.Rows Select CStr(r.Cells("Denominazione").Value & " " & r.Cells("Codice").Value & " " & r.Cells("Valore").Value)))
         frm.btnStampa.PerformClick()
         Assert.Contains("ROSSI RN004001 25.000 €", valori)
         Assert.Contains(DenominazioneSocieta & " RN007001 100.000 €", valori)
-        Assert.Equal(9, valori.Count)
+        Assert.Equal(10, valori.Count)
     End Sub
 
     <Fact>
@@ -172,8 +163,8 @@ Public Class frmEsploraDichiarazioniTest
         Dim proprietario As New Form
         proprietario.Show()
         Using esplora As New frmEsploraDichiarazioni
-            AlProssimoDialogo(Of frmEsploraDichiarazioni)(Sub(f) filtri = f.txtFiltroCodiceFiscale.Text & "|" & f.txtFiltroCognome.Text & "|" & f.txtFiltroNome.Text)
-            esplora.ShowDialog(proprietario, "RSSMRA70A01H501U", "ROSSI", "MARIO")
+            AlProssimoDialogo(Of frmEsploraDichiarazioni)(frm, Sub(f) filtri = f.txtFiltroCodiceFiscale.Text & "|" & f.txtFiltroCognome.Text & "|" & f.txtFiltroNome.Text)
+            Assert.Equal(DialogResult.Cancel, esplora.ShowDialog(proprietario, "RSSMRA70A01H501U", "ROSSI", "MARIO"))
         End Using
         proprietario.Close()
         Assert.Equal("RSSMRA70A01H501U|ROSSI|MARIO", filtri)
