@@ -11,7 +11,7 @@ Namespace DLL
     ''' </summary>
     Public Class DB
 
-        Public Shared Function OttieniConnesione() As DbConnection
+        Public Shared Function OttieniConnessione() As DbConnection
             Dim cs As ConnectionStringSettings = ConfigurationManager.ConnectionStrings("LeggiRedditi")
             Dim conn As DbConnection = DbProviderFactories.GetFactory(cs.ProviderName).CreateConnection
             conn.ConnectionString = cs.ConnectionString
@@ -36,7 +36,7 @@ Namespace DLL
         ''' </summary>
         Public Shared Sub ExecQry(ByVal sql As String, ByVal dt As DataTable, ByVal conn As DbConnection, ByVal trans As DbTransaction)
             Dim propria As Boolean = conn Is Nothing
-            If propria Then conn = OttieniConnesione()
+            If propria Then conn = OttieniConnessione()
             Try
                 Using dr As DbDataReader = ExecDataReader(sql, conn, trans)
                     dt.Load(dr)
@@ -48,7 +48,7 @@ Namespace DLL
 
         Public Shared Sub ExecQry(ByVal sql As String, ByVal conn As DbConnection, ByVal trans As DbTransaction)
             Dim propria As Boolean = conn Is Nothing
-            If propria Then conn = OttieniConnesione()
+            If propria Then conn = OttieniConnessione()
             Try
                 Using cmd As DbCommand = conn.CreateCommand
                     cmd.CommandText = sql

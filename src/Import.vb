@@ -610,7 +610,7 @@ Public Class Import
             Dim strIdentityDichiarazione As String = String.Empty
             Dim valori As String = String.Empty
             Dim iTipoModello As String = String.Empty
-            Dim sezAnticipatoTrim As String = String.Empty
+            Dim qry As String = String.Empty
             Dim vettQuadri As InfoField()
             Dim quadro As String = ""
             Dim vettRecord As InfoField()
@@ -633,7 +633,7 @@ Public Class Import
             vettRecordAttivita = Nothing
             vettRecordCodiceFiscale = Nothing
 
-            conn = DB.OttieniConnesione
+            conn = DB.OttieniConnessione
 
             'Creo l'identity della riga                
             strIdentity = DB.ProssimoID("IDFlusso", "Flussi", conn, Nothing)
@@ -690,10 +690,10 @@ Public Class Import
                         valori = valori.Remove(valori.Length - 1, 1)
 
                         'Eseguo ora la Query di inserimento dei dati
-                        sezAnticipatoTrim = "INSERT INTO Flussi(" & strSQL & ") VALUES (" & valori & ")"
+                        qry = "INSERT INTO Flussi(" & strSQL & ") VALUES (" & valori & ")"
 
                         'Eseguo l'inserimento della testata
-                        DB.ExecQry(sezAnticipatoTrim, conn, Nothing)
+                        DB.ExecQry(qry, conn, Nothing)
 
                     Case Me.NumeroRighe
                         'Sono all'ultima riga dove ho la coda
@@ -709,9 +709,9 @@ Public Class Import
                         Next
                         strSQL = strSQL.Remove(strSQL.Length - 1, 1)
 
-                        sezAnticipatoTrim = "UPDATE FLUSSI SET " & strSQL & " WHERE IDFlusso=" & DB.fNum(strIdentity)
+                        qry = "UPDATE FLUSSI SET " & strSQL & " WHERE IDFlusso=" & DB.fNum(strIdentity)
 
-                        DB.ExecQry(sezAnticipatoTrim, conn, Nothing)
+                        DB.ExecQry(qry, conn, Nothing)
 
                     Case Else
                         'Sono nei dettagli
@@ -804,7 +804,7 @@ Public Class Import
 
                             If appoCodQuad.Trim("0"c).Trim <> "" Then
 
-                                sezAnticipatoTrim = " INSERT INTO DichiarazioniQuadri" & _
+                                qry = " INSERT INTO DichiarazioniQuadri" & _
                                         "(fIDDichiarazione                ," & _
                                         "CodiceQuadro                       ," & _
                                         "ValoreContabile        ," & _
@@ -814,7 +814,7 @@ Public Class Import
                                         DB.fStr(appoIdQ) & "," & _
                                         DB.fStr(appoValContabile) & "," & _
                                         DB.fNum(k.ToString) & ") "
-                                DB.ExecQry(sezAnticipatoTrim, conn, Nothing)
+                                DB.ExecQry(qry, conn, Nothing)
 
                             End If
                         Next
@@ -823,8 +823,8 @@ Public Class Import
                         valori = valori.Remove(valori.Length - 1, 1)
 
                         Try
-                            sezAnticipatoTrim = "INSERT INTO Dichiarazioni(" & strSQL & ") VALUES (" & valori & ")"
-                            DB.ExecQry(sezAnticipatoTrim, conn, Nothing)
+                            qry = "INSERT INTO Dichiarazioni(" & strSQL & ") VALUES (" & valori & ")"
+                            DB.ExecQry(qry, conn, Nothing)
                         Catch ex As Exception
                             MsgBox(ex.Message)
                         End Try

@@ -15,7 +15,7 @@ Public Class frmAttivitaEconomiche2007
     End Sub
 
     Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-        Dim cn As Data.Common.DbConnection = DB.OttieniConnesione
+        Dim cn As Data.Common.DbConnection = DB.OttieniConnessione
         Try
             DB.ExecQry("DELETE FROM Ateco", cn, Nothing)
             For Each riga As String In IO.File.ReadAllLines("AttivitaEconomiche2007.txt", System.Text.Encoding.Default)

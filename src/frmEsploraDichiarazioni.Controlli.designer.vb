@@ -4,7 +4,7 @@ Partial Class frmEsploraDichiarazioni
     Friend WithEvents tabEsplora As System.Windows.Forms.TabControl
     Friend WithEvents tabRicerca As System.Windows.Forms.TabPage
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
-    Friend WithEvents lblNumeroDihiarazioniFisiche As System.Windows.Forms.Label
+    Friend WithEvents lblNumeroDichiarazioniFisiche As System.Windows.Forms.Label
     Friend WithEvents grdDichiarazioni As System.Windows.Forms.DataGridView
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents gbxRicerca As System.Windows.Forms.GroupBox

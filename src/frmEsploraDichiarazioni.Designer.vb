@@ -22,7 +22,7 @@ Partial Class frmEsploraDichiarazioni
         Me.pnlCaricamento = New System.Windows.Forms.Panel
         Me.Label52 = New System.Windows.Forms.Label
         Me.PictureBox1 = New System.Windows.Forms.PictureBox
-        Me.lblNumeroDihiarazioniFisiche = New System.Windows.Forms.Label
+        Me.lblNumeroDichiarazioniFisiche = New System.Windows.Forms.Label
         Me.grdDichiarazioni = New System.Windows.Forms.DataGridView
         Me.ctxMenuSoggetti = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.tsitmSoggettiApriRicercaIncrociataGepra = New System.Windows.Forms.ToolStripMenuItem
@@ -63,7 +63,7 @@ Partial Class frmEsploraDichiarazioni
         Me.btnTornaRicerca = New System.Windows.Forms.Button
         Me.btnChiudi2 = New System.Windows.Forms.Button
         Me.GroupBox2 = New System.Windows.Forms.GroupBox
-        Me.lnkModello720VaiConiuge = New System.Windows.Forms.LinkLabel
+        Me.lnkModello730VaiConiuge = New System.Windows.Forms.LinkLabel
         Me.Label11 = New System.Windows.Forms.Label
         Me.pnlPersonaGiuridica = New System.Windows.Forms.Panel
         Me.txtPGIva = New System.Windows.Forms.TextBox
@@ -270,7 +270,7 @@ Partial Class frmEsploraDichiarazioni
         Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Panel1.Controls.Add(Me.lblTotaliRedditi)
         Me.Panel1.Controls.Add(Me.pnlCaricamento)
-        Me.Panel1.Controls.Add(Me.lblNumeroDihiarazioniFisiche)
+        Me.Panel1.Controls.Add(Me.lblNumeroDichiarazioniFisiche)
         Me.Panel1.Controls.Add(Me.grdDichiarazioni)
         Me.Panel1.Controls.Add(Me.Label1)
         Me.Panel1.Controls.Add(Me.gbxRicerca)
@@ -323,15 +323,15 @@ Partial Class frmEsploraDichiarazioni
         Me.PictureBox1.TabIndex = 27
         Me.PictureBox1.TabStop = False
         '
-        'lblNumeroDihiarazioniFisiche
+        'lblNumeroDichiarazioniFisiche
         '
-        Me.lblNumeroDihiarazioniFisiche.AutoSize = True
-        Me.lblNumeroDihiarazioniFisiche.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblNumeroDihiarazioniFisiche.Location = New System.Drawing.Point(156, 144)
-        Me.lblNumeroDihiarazioniFisiche.Name = "lblNumeroDihiarazioniFisiche"
-        Me.lblNumeroDihiarazioniFisiche.Size = New System.Drawing.Size(190, 13)
-        Me.lblNumeroDihiarazioniFisiche.TabIndex = 5
-        Me.lblNumeroDihiarazioniFisiche.Text = "Dichiarazioni visualizzate: 0"
+        Me.lblNumeroDichiarazioniFisiche.AutoSize = True
+        Me.lblNumeroDichiarazioniFisiche.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblNumeroDichiarazioniFisiche.Location = New System.Drawing.Point(156, 144)
+        Me.lblNumeroDichiarazioniFisiche.Name = "lblNumeroDichiarazioniFisiche"
+        Me.lblNumeroDichiarazioniFisiche.Size = New System.Drawing.Size(190, 13)
+        Me.lblNumeroDichiarazioniFisiche.TabIndex = 5
+        Me.lblNumeroDichiarazioniFisiche.Text = "Dichiarazioni visualizzate: 0"
         '
         'grdDichiarazioni
         '
@@ -745,7 +745,7 @@ Partial Class frmEsploraDichiarazioni
         '
         Me.GroupBox2.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.GroupBox2.Controls.Add(Me.lnkModello720VaiConiuge)
+        Me.GroupBox2.Controls.Add(Me.lnkModello730VaiConiuge)
         Me.GroupBox2.Controls.Add(Me.Label11)
         Me.GroupBox2.Controls.Add(Me.pnlPersonaGiuridica)
         Me.GroupBox2.Controls.Add(Me.txtPFCapDomicilioAttuale)
@@ -801,16 +801,16 @@ Partial Class frmEsploraDichiarazioni
         Me.GroupBox2.TabIndex = 1
         Me.GroupBox2.TabStop = False
         '
-        'lnkModello720VaiConiuge
+        'lnkModello730VaiConiuge
         '
-        Me.lnkModello720VaiConiuge.AutoSize = True
-        Me.lnkModello720VaiConiuge.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lnkModello720VaiConiuge.Location = New System.Drawing.Point(427, 172)
-        Me.lnkModello720VaiConiuge.Name = "lnkModello720VaiConiuge"
-        Me.lnkModello720VaiConiuge.Size = New System.Drawing.Size(99, 13)
-        Me.lnkModello720VaiConiuge.TabIndex = 75
-        Me.lnkModello720VaiConiuge.TabStop = True
-        Me.lnkModello720VaiConiuge.Text = "VAI A CONIUGE"
+        Me.lnkModello730VaiConiuge.AutoSize = True
+        Me.lnkModello730VaiConiuge.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lnkModello730VaiConiuge.Location = New System.Drawing.Point(427, 172)
+        Me.lnkModello730VaiConiuge.Name = "lnkModello730VaiConiuge"
+        Me.lnkModello730VaiConiuge.Size = New System.Drawing.Size(99, 13)
+        Me.lnkModello730VaiConiuge.TabIndex = 75
+        Me.lnkModello730VaiConiuge.TabStop = True
+        Me.lnkModello730VaiConiuge.Text = "VAI A CONIUGE"
         '
         'Label11
         '

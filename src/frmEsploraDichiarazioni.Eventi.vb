@@ -101,8 +101,8 @@ Partial Public Class frmEsploraDichiarazioni
     End Sub
 
     ''' <summary>
-    ''' Ricerca e mostra il link al modello 720 del coniuge (se esiste)
-    ''' ove esiste il link, viene reso visibile il controllo lnkModello720VaiConiuge
+    ''' Ricerca e mostra il link al modello 730 del coniuge (se esiste)
+    ''' ove esiste il link, viene reso visibile il controllo lnkModello730VaiConiuge
     ''' </summary>
     ''' <remarks></remarks>
     Public Sub MostraLinkVaiDichiarazioneConiuge()
@@ -111,10 +111,10 @@ Partial Public Class frmEsploraDichiarazioni
         ' hidden otherwise.
         If mgrEsplora.DichiarazioneCongiunta(txtPFAnnoDichiarazione.Text, txtPFCodiceFiscale.Text, txtPFIdentificativoTelematico.Text, codFisConiuge) Then
             ' The spouse's tax code is kept in Tag and read back when the link is clicked.
-            lnkModello720VaiConiuge.Tag = codFisConiuge
-            lnkModello720VaiConiuge.Visible = True
+            lnkModello730VaiConiuge.Tag = codFisConiuge
+            lnkModello730VaiConiuge.Visible = True
         Else
-            lnkModello720VaiConiuge.Visible = False
+            lnkModello730VaiConiuge.Visible = False
         End If
     End Sub
 
@@ -146,7 +146,7 @@ Partial Public Class frmEsploraDichiarazioni
 
         ' The spouse link stays hidden unless MostraLinkVaiDichiarazioneConiuge finds a joint
         ' return for a TipoModello "3" return.
-        lnkModello720VaiConiuge.Visible = False
+        lnkModello730VaiConiuge.Visible = False
         'solo per dichiarazione sostituto, visualizza in maschera,Codice fiscale del dichiarante 
         'nel modello ST e Redditi sostituto
         lblPFCodiceFiscaleSostituto.Visible = False
@@ -186,7 +186,7 @@ Partial Public Class frmEsploraDichiarazioni
         txtPGAttivitaRG.Clear()
 
         ' The spouse link applies only to natural persons, so it is hidden for legal entities too.
-        lnkModello720VaiConiuge.Visible = False
+        lnkModello730VaiConiuge.Visible = False
     End Sub
 
 
@@ -229,7 +229,7 @@ Partial Public Class frmEsploraDichiarazioni
 
             If ControllaFiltri() Then
                 DichiarazioniRicerca()
-                ClacolaTotaliRedditi()
+                CalcolaTotaliRedditi()
             End If
 
             ' The loading indicator is hidden on both the normal path and the error path, so a
@@ -246,7 +246,7 @@ Partial Public Class frmEsploraDichiarazioni
     ''' <summary>
     ''' Changing the index raises Selecting, which checks the selection and loads the return.
     ''' </summary>
-    Private Sub btnVisualizzaDIchiarazione_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVisualizzaDichiarazione.Click
+    Private Sub btnVisualizzaDichiarazione_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVisualizzaDichiarazione.Click
         tabEsplora.SelectedIndex = 1
     End Sub
 
@@ -520,7 +520,7 @@ Partial Public Class frmEsploraDichiarazioni
     End Sub
 
 
-    Private Sub lnkModello720VaiConiuge_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkModello720VaiConiuge.LinkClicked
+    Private Sub lnkModello730VaiConiuge_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkModello730VaiConiuge.LinkClicked
 
         ' All filters are cleared first, so only year, telematic identifier and spouse tax code
         ' apply to the search.
@@ -530,7 +530,7 @@ Partial Public Class frmEsploraDichiarazioni
         ' still be read here.
         txtFiltroIdentificativoTelematico.Text = txtPFIdentificativoTelematico.Text
         txtFiltroAnno.Text = txtPFAnnoDichiarazione.Text
-        txtFiltroCodiceFiscale.Text = lnkModello720VaiConiuge.Tag
+        txtFiltroCodiceFiscale.Text = lnkModello730VaiConiuge.Tag
 
         btnCerca_Click(sender, e)
         ' Going back to the list tab shows the spouse's return in the results. Index 0 is never

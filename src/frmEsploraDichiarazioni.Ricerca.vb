@@ -72,7 +72,7 @@ Partial Public Class frmEsploraDichiarazioni
         DichiarazioneSettaGriglie()
 
         'Setta label
-        lblNumeroDihiarazioniFisiche.Text = "Dichiarazioni visualizzate: " & Me.grdDichiarazioni.Rows.Count.ToString
+        lblNumeroDichiarazioniFisiche.Text = "Dichiarazioni visualizzate: " & Me.grdDichiarazioni.Rows.Count.ToString
     End Sub
     ''' <summary>
     ''' Must run after the grid has been filled, because the columns are created from the DataTable.
@@ -168,7 +168,7 @@ Partial Public Class frmEsploraDichiarazioni
     End Sub
 
     '*** Totali redditi  ***
-    Sub ClacolaTotaliRedditi()
+    Sub CalcolaTotaliRedditi()
 
         ' The income column only exists when the search returned it. Without it there is no total
         ' to show, so the label is cleared below.

@@ -82,7 +82,7 @@ Partial Public Class frmEsploraDichiarazioni
     Friend WithEvents tsitmSoggettiApriRicercaIncrociataGepra As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Label56 As System.Windows.Forms.Label
     Friend WithEvents txtFiltroIdentificativoTelematico As System.Windows.Forms.TextBox
-    Friend WithEvents lnkModello720VaiConiuge As System.Windows.Forms.LinkLabel
+    Friend WithEvents lnkModello730VaiConiuge As System.Windows.Forms.LinkLabel
     Friend WithEvents Label57 As System.Windows.Forms.Label
 
 

@@ -4,7 +4,7 @@ Public Class frmIndicizzaQuadriValori
     ''' indexing runs.
     ''' </summary>
     Private puoChiudere As Boolean = False
-    Private Sub frmFiltroAddizionaleDichiaranteConiuge_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmIndicizzaQuadriValori_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         BackgroundWorker1.RunWorkerAsync()
     End Sub
 
@@ -25,7 +25,7 @@ Public Class frmIndicizzaQuadriValori
             ' COUNT(*) becomes the progress bar's Maximum. The counter starts at 1, so the last
             ' row read sets Value equal to max.
             Dim max As Integer = cnInt(dt.Rows(0).Item(0).ToString)
-            Dim cn As Data.Common.DbConnection = DB.OttieniConnesione
+            Dim cn As Data.Common.DbConnection = DB.OttieniConnessione
             Dim dr As Data.Common.DbDataReader = DB.ExecDataReader("SELECT * FROM Dichiarazioni", cn, Nothing)
             While dr.Read
                 AggiornaProgress(c, max)
@@ -77,7 +77,7 @@ Public Class frmIndicizzaQuadriValori
         End If
     End Sub
 
-    Private Sub frmFiltroAddizionaleDichiaranteConiuge_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmIndicizzaQuadriValori_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If Not Me.puoChiudere Then
             e.Cancel = True
         End If

@@ -12,14 +12,14 @@ Public Class frmQuadri2009
     ''' RunWorkerCompleted sets it to True.
     ''' </summary>
     Dim puoChiudere As Boolean = False
-    Private Sub frmQuadri2007_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmQuadri2009_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Cancelling here blocks every close attempt, whatever its reason, until puoChiudere is
         ' True. That includes the user's close button and the Close call in RunWorkerCompleted. It
         ' keeps the form on screen while the worker is still writing to the database.
         If Not puoChiudere Then e.Cancel = True
     End Sub
 
-    Private Sub frmQuadri2007_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmQuadri2009_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Starting the work in Load lets the form appear while the database work runs off the UI
         ' thread. No progress is reported, so the marquee bar just animates until the work ends.
         ' RunWorkerAsync throws if the worker is already busy; Load runs once per form instance,

@@ -35,7 +35,7 @@ Public Class frmEsploraDichiarazioniTest
     Public Sub LaRicercaUsaOgniFiltroEContaLeDichiarazioni()
         frm.txtFiltroAnno.Text = "2009"
         Assert.Equal(7, Cerca.Count)
-        Assert.Equal("Dichiarazioni visualizzate: 7", frm.lblNumeroDihiarazioniFisiche.Text)
+        Assert.Equal("Dichiarazioni visualizzate: 7", frm.lblNumeroDichiarazioniFisiche.Text)
         Assert.Equal("", frm.lblTotaliRedditi.Text)
         For Each filtro As Action In {Sub() frm.txtFiltroCodiceFiscale.Text = "RSSMRA", Sub() frm.txtFiltroCognome.Text = "ROSS",
                                       Sub() frm.txtFiltroNome.Text = "MARIO", Sub() frm.txtFiltroComuneDomicilio.Text = "ROMA",
@@ -106,8 +106,8 @@ Public Class frmEsploraDichiarazioniTest
         frm.tabEsplora.SelectedIndex = 0
         frm.btnSvuotaFiltri.PerformClick()
         Seleziona("BNCLCU")
-        Assert.True(frm.lnkModello720VaiConiuge.Visible)
-        Gestore("lnkModello720VaiConiuge_LinkClicked", New LinkLabelLinkClickedEventArgs(Nothing))
+        Assert.True(frm.lnkModello730VaiConiuge.Visible)
+        Gestore("lnkModello730VaiConiuge_LinkClicked", New LinkLabelLinkClickedEventArgs(Nothing))
         Assert.Equal(0, frm.tabEsplora.SelectedIndex)
         Assert.Equal({"VRDANN82A41F205Y"}, frm.grdDichiarazioni.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("CodiceFiscaleDichiarante").Value.ToString))
     End Sub
