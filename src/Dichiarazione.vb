@@ -10,8 +10,7 @@ Public Class Dichiarazione
     ''' a String.
     ''' </summary>
     Public Function FiltroTipoRedditoGenera(ByVal campo As String, ByVal elencoCodici As String) As Object
-        Dim codici As String = elencoCodici
-        Dim codice() As String = codici.Split(",")
+        Dim codice() As String = elencoCodici.Split(",")
 
         Dim filtro As String = ""
         Dim cod As String
@@ -44,7 +43,6 @@ Public Class Dichiarazione
         Dim qry As String = ""
         Dim dt As New DataTable
 
-        qry = ""
         qry = " SELECT  Dichiarazioni.IDDichiarazione,Dichiarazioni.fIDFlusso,Dichiarazioni.TipoModello" & _
                ",Dichiarazioni.IdentificativoTelematico,Modelli.Descrizione AS DescrizioneModello" & _
               ",Flussi.Anno,'Persona fisica' AS TipoPersona" & _
@@ -359,10 +357,6 @@ Public Class Dichiarazione
         Dim qry As String = ""
         Dim dt As New DataTable
 
-        Dim dtQuadri As New DataTable
-
-        qry = ""
-
         ' This typed dataset table feeds the printed report, and every value is copied into it as
         ' text.
         Dim dsDic As New dsDichiarazione
@@ -549,7 +543,6 @@ Public Class Dichiarazione
         Dim qry As String = ""
         Dim dt As New DataTable
 
-        qry = ""
         qry = " SELECT DISTINCT Dichiarazioni.IDDichiarazione,Dichiarazioni.IdentificativoTelematico,Dichiarazioni.CasellaCorrettiva" & _
               ",Dichiarazioni.CasellaIntegrativa,Dichiarazioni.StatoDichiarazione,Dichiarazioni.CodiceFiscaleSostituto" & _
               ",Dichiarazioni.fIDFlusso,Dichiarazioni.TipoModello" & _

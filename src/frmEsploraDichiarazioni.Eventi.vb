@@ -547,8 +547,6 @@ Partial Public Class frmEsploraDichiarazioni
         ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles grdDichiarazioni.ColumnHeaderMouseClick
 
         If grdDichiarazioni.Columns(e.ColumnIndex).Name = "ValoreFiltro" Then
-            Dim tb As DataTable = New DataTable
-
             ' The flag starts False and is flipped before sorting, so the first click on the
             ' header sorts ascending and each later click reverses the order.
             RigheValoreFiltroOrdinamentoCrescente = Not (RigheValoreFiltroOrdinamentoCrescente)
